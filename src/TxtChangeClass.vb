@@ -12,10 +12,7 @@ Public Class TxtChangeClass
             Case ""
                 Return ""
             Case Else
-                Dim rtnStr As String
-
-                rtnStr = StrConv(Str, VbStrConv.Wide) '文字列から生成
-                Return rtnStr
+                Return StrConv(Str, VbStrConv.Wide) '文字列から生成
         End Select
     End Function
 
@@ -26,13 +23,10 @@ Public Class TxtChangeClass
             Case ""
                 Return ""
             Case Else
-                Dim rtnStr As String
-
                 ' Narrow likewise converts every full-width character it can, including katakana
                 ' and the ideographic space. Use StrChNarrowA or StrChNarrowK for a narrower
                 ' scope.
-                rtnStr = StrConv(Str, VbStrConv.Narrow) '文字列から生成
-                Return rtnStr
+                Return StrConv(Str, VbStrConv.Narrow) '文字列から生成
         End Select
     End Function
 
@@ -43,12 +37,9 @@ Public Class TxtChangeClass
             Case ""
                 Return ""
             Case Else
-                Dim rtnStr As String
-
                 ' StrConv is called without a LocaleID, so the result follows the current culture;
                 ' the same holds for every StrConv call in this class.
-                rtnStr = StrConv(Str, VbStrConv.Hiragana) '文字列から生成
-                Return rtnStr
+                Return StrConv(Str, VbStrConv.Hiragana) '文字列から生成
         End Select
     End Function
 
@@ -59,10 +50,7 @@ Public Class TxtChangeClass
             Case ""
                 Return ""
             Case Else
-                Dim rtnStr As String
-
-                rtnStr = StrConv(Str, VbStrConv.Katakana) '文字列から生成
-                Return rtnStr
+                Return StrConv(Str, VbStrConv.Katakana) '文字列から生成
         End Select
     End Function
 
